@@ -36,7 +36,7 @@ Public Class Metronomo
         Volume.Value = volume_metronomo
         Label3.Text = Str(Volume.Value)
         Dim i As Integer
-        Label4.Text = "Larghetto"
+        set_tempo()
         Label1.Text = Metro.Value
         ' Assigning the Double to an Integer rounds it to whole milliseconds, so 208 BPM gives
         ' 60/208*1000 = 288.46, stored as 288. The slider's 40–208 range keeps this between 288
