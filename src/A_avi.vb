@@ -57,7 +57,7 @@ Public Class A_avi
         g.DrawLine(borderPen, sender.ClientRectangle.Left + 1, yPos, stringRectangle.X - 2, yPos)
         g.DrawLine(borderPen, stringRectangle.X + stringRectangle.Width + 1, yPos, sender.ClientRectangle.Width - borderSize + 1, yPos)
         g.DrawLine(borderPen, sender.ClientRectangle.Width - borderSize, yPos, sender.ClientRectangle.Width - borderSize, sender.ClientRectangle.Height - 1)
-        g.Dispose()
+        borderPen.Dispose()
 
     End Sub
     ''' <summary>
@@ -216,6 +216,7 @@ Public Class A_avi
             ' media, balance and loop points are kept.
             set_controlli_x_apri()
         Catch ex As Exception
+            set_controlli_x_apri()
             MessageBox.Show(ex.Message)
         End Try
     End Sub

@@ -62,12 +62,12 @@ Public Class A_jpg
                     ' The image is read from the copy named by the "A." and "jpg" arguments above,
                     ' in the startup folder, not from the chosen file.
                     Me.JPG.ImageLocation = Application.StartupPath + "\A.jpg"
-                    Me.Text = Me.Text & " - " & perc_file_crypt
+                    Me.Text = "Ausilio Immagine - " & perc_file_crypt
 
                 Else
                     Me.JPG.ImageLocation = ""
                     Me.JPG.ImageLocation = perc_file_crypt
-                    Me.Text = Me.Text & " - " & perc_file_crypt
+                    Me.Text = "Ausilio Immagine - " & perc_file_crypt
 
                     set_controlli_x_apri()
                 End If
@@ -77,7 +77,8 @@ Public Class A_jpg
 
 
         Catch ex As Exception
-
+            set_controlli_x_apri()
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 

@@ -48,7 +48,7 @@ Public Class A_mp3
         g.DrawLine(pn, r.X + r.Width + 1, y, l.Width - borderSize + 1, y)
         g.DrawLine(pn, l.Width - borderSize, y, l.Width - borderSize, l.Height - 1)
 
-        g.Dispose()
+        pn.Dispose()
     End Sub
     ''' <summary>
     ''' A value of 0.0 alone does not mean "unset". Timer1_Tick and the save handlers read the loop
@@ -149,8 +149,8 @@ Public Class A_mp3
         End If
     End Sub
     ''' <summary>
-    ''' Undoes what apri_file does while a file loads. It runs on every path that does not throw,
-    ''' including a cancelled dialog.
+    ''' Undoes what apri_file does while a file loads. It runs on every path, including a
+    ''' cancelled dialog and an error.
     ''' </summary>
     Private Sub set_controlli_x_apri()
         Call abil_menu()
@@ -234,6 +234,7 @@ Public Class A_mp3
 
 
         Catch ex As Exception
+            Call set_controlli_x_apri()
             MessageBox.Show(ex.Message)
         End Try
     End Sub

@@ -46,7 +46,7 @@ Public Class A_pdf
                     ' cleared before it is set again.
                     PDF.src = ""
                     PDF.src = Application.StartupPath & "\A.pdf"
-                    Text = Text & " - " & perc_file_crypt
+                    Text = "Ausilio Pdf - " & perc_file_crypt
 
                 Else
 
@@ -54,13 +54,14 @@ Public Class A_pdf
                     set_controlli_x_apri()
                     PDF.src = ""
                     PDF.src = perc_file_crypt
-                    Text = Text & " - " & perc_file_crypt
+                    Text = "Ausilio Pdf - " & perc_file_crypt
 
                 End If
 
             End If
         Catch ex As Exception
-
+            set_controlli_x_apri()
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub ApriToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ApriToolStripMenuItem.Click

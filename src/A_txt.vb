@@ -46,7 +46,7 @@ Public Class A_txt
 
                     set_controlli_x_apri()
                     TXT.Clear()
-                    Text = Text & " - " & perc_file_crypt
+                    Text = "Ausilio Testo - " & perc_file_crypt
                     ' PlainText keeps any RTF markup in the file as literal characters.
                     TXT.LoadFile(Application.StartupPath & "\A.txt", RichTextBoxStreamType.PlainText)
 
@@ -55,7 +55,7 @@ Public Class A_txt
                     ' Free mode loads the chosen file directly, without decryption.
                     set_controlli_x_apri()
                     TXT.Clear()
-                    Text = Text & " - " & perc_file_crypt
+                    Text = "Ausilio Testo - " & perc_file_crypt
                     TXT.LoadFile(perc_file_crypt, RichTextBoxStreamType.PlainText)
 
 
@@ -63,7 +63,8 @@ Public Class A_txt
 
             End If
         Catch ex As Exception
-
+            set_controlli_x_apri()
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub ApriToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ApriToolStripMenuItem.Click

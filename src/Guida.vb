@@ -8,10 +8,10 @@ Public Class Guida
     Dim dim_char As Single = 12 ' Dimensione del carattere
 
     ''' <summary>
-    ''' Activated fires each time the window regains focus, so help.txt is reloaded every time; if
-    ''' it is missing or unreadable, the error is shown and the window closes.
+    ''' Shown fires once, when the window first shows, so help.txt is loaded once; if it is missing
+    ''' or unreadable, the error is shown and the window closes.
     ''' </summary>
-    Private Sub Guida_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub Guida_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Try
             TXT.Clear()
 

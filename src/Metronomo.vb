@@ -34,6 +34,7 @@ Public Class Metronomo
         Volume.Maximum = 100
         Volume.Minimum = 0
         Volume.Value = volume_metronomo
+        Player.settings.volume = Volume.Value
         Label3.Text = Str(Volume.Value)
         Dim i As Integer
         set_tempo()
@@ -145,6 +146,7 @@ Public Class Metronomo
         Dim disegno As Graphics = CreateGraphics()
         disegno.DrawLine(pennaDisegno, x1, y1, x2, y2)
         pennaDisegno.Dispose()
+        disegno.Dispose()
     End Sub
     Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
         Player.Ctlcontrols.play()

@@ -78,7 +78,7 @@ Public Class Principale
         g.DrawLine(pen, rect.Width - borderSize, _
             textMiddle, _
             rect.Width - borderSize, rect.Height - 1)
-        g.Dispose()
+        pen.Dispose()
     End Sub
 
 #End Region
@@ -169,6 +169,7 @@ Public Class Principale
                 set_controlli_x_apri()
             End If
         Catch ex As Exception
+            set_controlli_x_apri()
             MessageBox.Show(ex.Message)
         End Try
     End Sub

@@ -326,6 +326,15 @@ Module Tests
             Esegui(AddressOf caso.Item1.PerformClick)
             Verifica(lettori.All(Function(l) l.playState = caso.Item2), caso.Item1.Text)
         Next
+        ' The flat frame of each group box is drawn on the paint's Graphics, which stays usable.
+        Dim dipingi = GetType(Control).GetMethod("OnPaint", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        For Each riquadro In {p.GroupBox1, Forms.A_avi.GroupBox1, Forms.A_mp3.GroupBox1}
+            Using tela As New Drawing.Bitmap(riquadro.Width, riquadro.Height), g = Drawing.Graphics.FromImage(tela)
+                dipingi.Invoke(riquadro, {New PaintEventArgs(g, riquadro.ClientRectangle)})
+                g.FillRectangle(Drawing.Brushes.White, 0, 0, 1, 1)
+                Uguale(Drawing.Color.Black.ToArgb(), tela.GetPixel(0, riquadro.Height - 1).ToArgb(), riquadro.Parent.Name & " frame")
+            End Using
+        Next
         Esegui(AddressOf Forms.A_avi.Bilanciamento100ToolStripMenuItem.PerformClick)
         Uguale(-100, Forms.A_avi.Player.settings.balance, "helper balance")
         Esegui(AddressOf p.RipetiBranoToolStripMenuItem.PerformClick)
