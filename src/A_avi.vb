@@ -29,7 +29,7 @@ Public Class A_avi
         g.Clear(sender.BackColor)
         Dim stringSize As Size
         ' resize  rectangle respect to text 
-        Dim FLAG As TextFormatFlags = CType(TextFormatFlags.Default, TextFormatFlags)
+        Dim FLAG As TextFormatFlags = TextFormatFlags.Default
         Dim stringRectangle As Rectangle = sender.ClientRectangle
         ' Reserves the 8 pixels the caption is shifted right below, so the measured text fits in
         ' the remaining width.
