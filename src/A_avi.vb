@@ -84,11 +84,9 @@ Public Class A_avi
 
     Private Sub A_avi_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         fine_carico = True
-        Dim verifica As Boolean
         ' The toolbar items on Principale are shared with A_mp3 windows; they are hidden only when
         ' none of those is still open.
-        verifica = Module1.Verifica_A_aperti("A_mp3")
-        If verifica = False Then
+        If Module1.Verifica_A_aperti("A_mp3") = False Then
             Principale.PlayTotaleToolStripMenuItem.Visible = False
             Principale.PausaTotaleToolStripMenuItem.Visible = False
             Principale.StopTotaleToolStripMenuItem.Visible = False
@@ -174,9 +172,7 @@ Public Class A_avi
                 ' With player_free set, the chosen file plays as is. Otherwise it is unlocked
                 ' first, and the copy in the startup folder, A.avi, is played.
                 If player_free = False Then
-                    Dim decrypt_x_esecuzione As Boolean
-                    decrypt_x_esecuzione = decrypt_file(perc_file_crypt, "A.", "avi")
-                    If decrypt_x_esecuzione = False Then
+                    If decrypt_file(perc_file_crypt, "A.", "avi") = False Then
                         ' If unlocking fails, click.mp3 from the startup folder plays instead.
                         ' perc_file_crypt is cleared, so no source path is kept.
                         If My.Computer.FileSystem.FileExists(Application.StartupPath & "\click.mp3") = True Then

@@ -1,7 +1,6 @@
 Public Class A_mp3
     Private Sub GroupBox1_Paint(sender As Object, e As PaintEventArgs) Handles GroupBox1.Paint
-        Dim g = e.Graphics
-        DrawFlattedGroupBox(g, GroupBox1, Color.Black, 1)
+        DrawFlattedGroupBox(e.Graphics, GroupBox1, Color.Black, 1)
     End Sub
     ''' <summary>
     ''' Paints the group box flat: clears it to BackColor, draws the caption, then draws a
@@ -89,8 +88,7 @@ Public Class A_mp3
     ''' </summary>
     Private Sub A_mp3_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         fine_carico = True
-        Dim stato As Boolean = Verifica_A_aperti("A_avi")
-        If stato = False Then
+        If Verifica_A_aperti("A_avi") = False Then
             Principale.PlayTotaleToolStripMenuItem.Visible = False
             Principale.PausaTotaleToolStripMenuItem.Visible = False
             Principale.StopTotaleToolStripMenuItem.Visible = False
@@ -165,9 +163,7 @@ Public Class A_mp3
         Try
             OpenFileDialog1.FileName = ""
             OpenFileDialog1.Filter = "Ausilio |*.mp3;"
-            Dim mydialogresult As DialogResult = OpenFileDialog1.ShowDialog()
-
-            If mydialogresult = Windows.Forms.DialogResult.OK Then
+            If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 perc_file_crypt = OpenFileDialog1.FileName
                 ' The player is stopped and its URL cleared before decrypting, and the menus here
                 ' and in Principale stay locked until set_controlli_x_apri.
@@ -183,11 +179,10 @@ Public Class A_mp3
                 ' When player_free is False the chosen file is not played directly. It goes
                 ' through decrypt_file, and on success the fixed file StartupPath\A.mp3 is played.
                 If player_free = False Then
-                    Dim ris As Boolean = decrypt_file(perc_file_crypt, "A.", "mp3")
                     ' Decrypt failed. The default click.mp3 plays instead and perc_file_crypt is
                     ' cleared. If click.mp3 is missing, URL stays empty and Load will close the
                     ' form.
-                    If ris = False Then
+                    If decrypt_file(perc_file_crypt, "A.", "mp3") = False Then
                         If My.Computer.FileSystem.FileExists(Application.StartupPath + "\click.mp3") Then
                             Player.URL = Application.StartupPath + "\click.mp3"
                             ' play() is called before the seek to 0; the Timer1_Tick jumps keep

@@ -11,8 +11,7 @@ Public Class Principale
 #Region "Disegno Bordo Group_Box"
 
     Private Sub GroupBox1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles GroupBox1.Paint
-        Dim g As Graphics = e.Graphics
-        DrawFlattedGroupBox(g, GroupBox1, System.Drawing.Color.Black, 1)
+        DrawFlattedGroupBox(e.Graphics, GroupBox1, System.Drawing.Color.Black, 1)
     End Sub
     ''' <summary>
     ''' This draws the caption and a border of borderSize pixels, with the top line broken around
