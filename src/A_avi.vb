@@ -182,7 +182,7 @@ Public Class A_avi
                             perc_file_crypt = ""
                             FileCaricato.Text = "File Def"
                         Else
-                            MsgBox("File Def Non Trovato, se il problema persiste reinstallare l'applicativo", 64, "Info")
+                            MsgBox("File Def Non Trovato, se il problema persiste reinstallare l'applicativo", MsgBoxStyle.Information, "Info")
                             perc_file_crypt = ""
                             FileCaricato.Text = "NO File Def"
                         End If
@@ -223,7 +223,7 @@ Public Class A_avi
 
     Private Sub RipetiBranoToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles RipetiBranoToolStripMenuItem.Click
         If Me.Player.URL = "" Then 'se non c'è niente di caricato nel player
-            MsgBox("File Ausilio Non Caricato", 64, "info")
+            MsgBox("File Ausilio Non Caricato", MsgBoxStyle.Information, "info")
             Me.RipetiBranoToolStripMenuItem.Checked = False
             Me.Timer1.Enabled = False
             Exit Sub
@@ -273,7 +273,7 @@ Public Class A_avi
 
     Private Sub SalvaPosStartToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SalvaPosStartToolStripMenuItem.Click
         If Me.Player.URL = "" Then 'se non c'è niente di caricato nel player
-            MsgBox("File Ausilio Non Caricato", 64, "info")
+            MsgBox("File Ausilio Non Caricato", MsgBoxStyle.Information, "info")
             Me.RipetiBranoToolStripMenuItem.Checked = False
             Me.Timer1.Enabled = False
             Exit Sub
@@ -293,7 +293,7 @@ Public Class A_avi
                     PosStartToolStripMenuItem.Text = "Pos Start = " & (pos_play.ToString)
                     Me.Timer1.Enabled = True
                 Else
-                    MsgBox("Il punto di Start deve trovarsi almeno 3 sec. prima del punto di Stop", 64, " Info")
+                    MsgBox("Il punto di Start deve trovarsi almeno 3 sec. prima del punto di Stop", MsgBoxStyle.Information, " Info")
                 End If
             End If
         End If
@@ -302,7 +302,7 @@ Public Class A_avi
 
     Private Sub SalvaPosStopToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SalvaPosStopToolStripMenuItem.Click
         If Me.Player.URL = "" Then 'se non c'è niente di caricato nel player
-            MsgBox("File Ausilio Non Caricato", 64, "info")
+            MsgBox("File Ausilio Non Caricato", MsgBoxStyle.Information, "info")
             Me.RipetiBranoToolStripMenuItem.Checked = False
             Me.Timer1.Enabled = False
             Exit Sub
@@ -320,7 +320,7 @@ Public Class A_avi
                     PosStopToolStripMenuItem.Text = "Pos Stop = " & (pos_stop.ToString)
                     Me.Timer1.Enabled = True
                 Else
-                    MsgBox("Il punto di Stop deve trovarsi almeno 3 sec. dopo il punto di Start", 64, " Info")
+                    MsgBox("Il punto di Stop deve trovarsi almeno 3 sec. dopo il punto di Start", MsgBoxStyle.Information, " Info")
                 End If
             End If
         End If
@@ -329,7 +329,7 @@ Public Class A_avi
 
     Private Sub ResetAllToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ResetAllToolStripMenuItem.Click
         If Me.Player.URL = "" Then 'se non c'è niente di caricato nel player
-            MsgBox("File Ausilio Non Caricato", 64, "info")
+            MsgBox("File Ausilio Non Caricato", MsgBoxStyle.Information, "info")
             Exit Sub
         Else
             Player.Ctlcontrols.pause()
@@ -343,7 +343,7 @@ Public Class A_avi
 
     Private Sub ResetPosStartToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ResetPosStartToolStripMenuItem.Click
         If Me.Player.URL = "" Then 'se non c'è niente di caricato nel player
-            MsgBox("File Ausilio Non Caricato", 64, "info")
+            MsgBox("File Ausilio Non Caricato", MsgBoxStyle.Information, "info")
             Exit Sub
         Else
             ' Looping stays on here. With the start cleared and a stop still set, the loop returns
@@ -356,7 +356,7 @@ Public Class A_avi
 
     Private Sub ResetPosStopToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ResetPosStopToolStripMenuItem.Click
         If Me.Player.URL = "" Then 'se non c'è niente di caricato nel player
-            MsgBox("File Ausilio Non Caricato", 64, "info")
+            MsgBox("File Ausilio Non Caricato", MsgBoxStyle.Information, "info")
             Exit Sub
         Else
             Player.Ctlcontrols.pause()
@@ -367,7 +367,7 @@ Public Class A_avi
 
     Private Sub BilanciamentoToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BilanciamentoToolStripMenuItem.Click
         If Me.Player.URL = "" Then 'se non c'è niente di caricato nel player
-            MsgBox("File Ausilio Non Caricato", 64, "info")
+            MsgBox("File Ausilio Non Caricato", MsgBoxStyle.Information, "info")
             Exit Sub
         Else
             ' Balance runs from -100 (full left) to 100 (full right); the combo box mirrors the
@@ -379,7 +379,7 @@ Public Class A_avi
 
     Private Sub Bilanciamento100ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Bilanciamento100ToolStripMenuItem.Click
         If Me.Player.URL = "" Then 'se non c'è niente di caricato nel player
-            MsgBox("File Ausilio Non Caricato", 64, "info")
+            MsgBox("File Ausilio Non Caricato", MsgBoxStyle.Information, "info")
             Exit Sub
         Else
             Player.settings.balance = -100
@@ -390,7 +390,7 @@ Public Class A_avi
 
     Private Sub ResetBilanciamentoToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ResetBilanciamentoToolStripMenuItem.Click
         If Me.Player.URL = "" Then 'se non c'è niente di caricato nel player
-            MsgBox("File Ausilio Non Caricato", 64, "info")
+            MsgBox("File Ausilio Non Caricato", MsgBoxStyle.Information, "info")
             Exit Sub
         Else
             Player.settings.balance = 0
