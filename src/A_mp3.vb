@@ -11,41 +11,41 @@ Public Class A_mp3
 
         Dim flags As TextFormatFlags = TextFormatFlags.Default
 
-        Dim l As Rectangle = sender.ClientRectangle
-        Dim r As Rectangle = l
+        Dim rect As Rectangle = sender.ClientRectangle
+        Dim rectText As Rectangle = rect
         ' Leaves 8 px for the caption's left offset, so the text is measured against the width
         ' that is really left for it.
-        r.Width -= 8
+        rectText.Width -= 8
 
-        Dim sz As Size = TextRenderer.MeasureText(g, sender.Text, sender.Font, New Size(r.Width, r.Height), flags)
-        r.Width = sz.Width
-        r.Height = sz.Height
+        Dim sz As Size = TextRenderer.MeasureText(g, sender.Text, sender.Font, New Size(rectText.Width, rectText.Height), flags)
+        rectText.Width = sz.Width
+        rectText.Height = sz.Height
         If (flags And TextFormatFlags.Right) = TextFormatFlags.Right Then
-            r.X = l.Right - r.Width - 8
+            rectText.X = rect.Right - rectText.Width - 8
         Else
-            r.X += 8
+            rectText.X += 8
         End If
 
         Dim foreC As Color = If(sender.Enabled, sender.ForeColor, SystemColors.GrayText)
 
 
-        TextRenderer.DrawText(g, sender.Text, sender.Font, r, foreC, flags)
+        TextRenderer.DrawText(g, sender.Text, sender.Font, rectText, foreC, flags)
 
         ' Widens the caption rectangle by 2 px on each side, so the top border stops short of the
         ' text. When the measured width is 0 the gap is not widened.
-        If r.Width > 0 Then
-            r.Inflate(2, 0)
+        If rectText.Width > 0 Then
+            rectText.Inflate(2, 0)
         End If
 
         Dim pn As New Pen(borderColor, borderSize)
         ' Top border runs through the middle of the caption line. With a font height of 13, 13 / 2
         ' = 6.5 and CInt rounds to even, giving y = 6.
-        Dim y As Integer = CInt(l.Top + (sender.Font.Height / 2))
-        g.DrawLine(pn, l.Left + (borderSize - 1), y, l.Left + (borderSize - 1), l.Height - 1)
-        g.DrawLine(pn, l.Left + (borderSize - 1), l.Height - borderSize, l.Width - borderSize, l.Height - borderSize)
-        g.DrawLine(pn, l.Left + 1, y, r.X - 2, y)
-        g.DrawLine(pn, r.X + r.Width + 1, y, l.Width - borderSize + 1, y)
-        g.DrawLine(pn, l.Width - borderSize, y, l.Width - borderSize, l.Height - 1)
+        Dim y As Integer = CInt(rect.Top + (sender.Font.Height / 2))
+        g.DrawLine(pn, rect.Left + (borderSize - 1), y, rect.Left + (borderSize - 1), rect.Height - 1)
+        g.DrawLine(pn, rect.Left + (borderSize - 1), rect.Height - borderSize, rect.Width - borderSize, rect.Height - borderSize)
+        g.DrawLine(pn, rect.Left + 1, y, rectText.X - 2, y)
+        g.DrawLine(pn, rectText.X + rectText.Width + 1, y, rect.Width - borderSize + 1, y)
+        g.DrawLine(pn, rect.Width - borderSize, y, rect.Width - borderSize, rect.Height - 1)
 
         pn.Dispose()
     End Sub
