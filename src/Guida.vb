@@ -23,7 +23,7 @@ Public Class Guida
         End Try
     End Sub
 
-    Private Sub CarattereToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CarattereToolStripMenuItem.Click
+    Private Sub CarattereToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CarattereToolStripMenuItem.Click
         ' Checked before incrementing, so 24 becomes 25 and nothing goes above.
         If dim_char >= 25 Then MsgBox(" Diminuire la dimensione del carattere", MsgBoxStyle.Information, "Info") : Exit Sub
         dim_char = dim_char + 1
@@ -31,7 +31,7 @@ Public Class Guida
         TXT.Font = New Font("Microsoft Sans Serif", dim_char, FontStyle.Regular)
     End Sub
 
-    Private Sub CarattereToolStripMenuItem1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CarattereToolStripMenuItem1.Click
+    Private Sub CarattereToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CarattereToolStripMenuItem1.Click
         If dim_char <= 5 Then MsgBox(" Aumentare la dimensione del carattere", MsgBoxStyle.Information, "Info") : Exit Sub
         dim_char = dim_char - 1
 

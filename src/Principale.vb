@@ -331,7 +331,7 @@ Public Class Principale
         delete_file()
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Principale_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Temporary P.* and A.* files left from an earlier run are removed first.
         delete_file()
         ToolStripStatusLabel5.Visible = False
@@ -738,7 +738,7 @@ Public Class Principale
     Private Sub ToolStripComboBox1_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles ToolStripComboBox1.SelectedIndexChanged
         Player.settings.balance = CInt(Val(ToolStripComboBox1.Text))
     End Sub
-    Private Sub MetronomoToolStripMenuItem_Click_1(sender As System.Object, e As System.EventArgs) Handles MetronomoToolStripMenuItem.Click
+    Private Sub MetronomoToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles MetronomoToolStripMenuItem.Click
         If Player.URL = "" Then
             MsgBox("File Principale Non Caricato", MsgBoxStyle.Information, "info")
             Exit Sub
