@@ -36,7 +36,7 @@ Partial Class Metronomo
         Me.Label_bpm = New System.Windows.Forms.Label()
         Me.Label_secondi = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()
-        Me.Label_metronono = New System.Windows.Forms.Label()
+        Me.Label_metronomo = New System.Windows.Forms.Label()
         Me.Label7 = New System.Windows.Forms.Label()
         Me.Label8 = New System.Windows.Forms.Label()
         Me.Label9 = New System.Windows.Forms.Label()
@@ -164,15 +164,15 @@ Partial Class Metronomo
         Me.Label2.TabIndex = 12
         Me.Label2.Text = "0"
         '
-        'Label_metronono
+        'Label_metronomo
         '
-        Me.Label_metronono.Font = New System.Drawing.Font("Microsoft Sans Serif", 27.75!, System.Drawing.FontStyle.Underline, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label_metronono.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.Label_metronono.Location = New System.Drawing.Point(213, 0)
-        Me.Label_metronono.Name = "Label_metronono"
-        Me.Label_metronono.Size = New System.Drawing.Size(277, 43)
-        Me.Label_metronono.TabIndex = 13
-        Me.Label_metronono.Text = "Metronomo"
+        Me.Label_metronomo.Font = New System.Drawing.Font("Microsoft Sans Serif", 27.75!, System.Drawing.FontStyle.Underline, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label_metronomo.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label_metronomo.Location = New System.Drawing.Point(213, 0)
+        Me.Label_metronomo.Name = "Label_metronomo"
+        Me.Label_metronomo.Size = New System.Drawing.Size(277, 43)
+        Me.Label_metronomo.TabIndex = 13
+        Me.Label_metronomo.Text = "Metronomo"
         '
         'Label7
         '
@@ -303,7 +303,7 @@ Partial Class Metronomo
         Me.Controls.Add(Me.Label9)
         Me.Controls.Add(Me.Label8)
         Me.Controls.Add(Me.Label7)
-        Me.Controls.Add(Me.Label_metronono)
+        Me.Controls.Add(Me.Label_metronomo)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.Label_secondi)
         Me.Controls.Add(Me.Label_bpm)
@@ -337,7 +337,7 @@ Partial Class Metronomo
     Friend WithEvents Label_bpm As System.Windows.Forms.Label
     Friend WithEvents Label_secondi As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents Label_metronono As System.Windows.Forms.Label
+    Friend WithEvents Label_metronomo As System.Windows.Forms.Label
     Friend WithEvents Label7 As System.Windows.Forms.Label
     Friend WithEvents Label8 As System.Windows.Forms.Label
     Friend WithEvents Label9 As System.Windows.Forms.Label
