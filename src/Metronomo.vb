@@ -1,7 +1,7 @@
 Public Class Metronomo
     Dim flag As Integer = 0
     Dim bpm As Integer = 0
-    Dim second As Integer = 0
+    Dim milliseconds As Integer = 0
     '-------------------------------------------------------------------------------------------------------
     Private Sub Metronomo_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Tempo and volume are kept only when the auto-start item is checked. Otherwise the next
@@ -42,7 +42,7 @@ Public Class Metronomo
         ' Assigning the Double to an Integer rounds it to whole milliseconds, so 208 BPM gives
         ' 60/208*1000 = 288.46, stored as 288. The slider's 40–208 range keeps this between 288
         ' and 1500.
-        second = 60 / Metro.Value * 1000
+        milliseconds = 60 / Metro.Value * 1000
         Dim appoggio_second As String = Str(60 / (Metro.Value))
         If appoggio_second.Length <= 5 Then
             i = appoggio_second.Length
@@ -55,8 +55,8 @@ Public Class Metronomo
         Dim i As Integer
         bpm = Metro.Value
         Label1.Text = bpm
-        second = 60 / Metro.Value * 1000
-        Timer1.Interval = second
+        milliseconds = 60 / Metro.Value * 1000
+        Timer1.Interval = milliseconds
         ' Str puts a leading space before positive numbers, so the five characters include it. At
         ' 70 BPM, " .857142857142857" is cut to " .857", which truncates rather than rounds.
         Dim appoggio_second As String = Str(60 / (Metro.Value))
