@@ -23,8 +23,6 @@ Public Class Metronomo
         End If
 
         Player.Visible = False
-        ' 1500 ms is one beat at 40 BPM, the slider minimum.
-        Timer1.Interval = 1500
         Timer1.Enabled = False
         Metro.Maximum = 208
         Metro.Minimum = 40
@@ -36,25 +34,15 @@ Public Class Metronomo
         Volume.Value = volume_metronomo
         Player.settings.volume = Volume.Value
         Label3.Text = Str(Volume.Value)
-        Dim i As Integer
         set_tempo()
-        Label1.Text = Metro.Value
-        ' Assigning the Double to an Integer rounds it to whole milliseconds, so 208 BPM gives
-        ' 60/208*1000 = 288.46, stored as 288. The slider's 40–208 range keeps this between 288
-        ' and 1500.
-        milliseconds = 60 / Metro.Value * 1000
-        Dim appoggio_second As String = Str(60 / (Metro.Value))
-        If appoggio_second.Length <= 5 Then
-            i = appoggio_second.Length
-        Else
-            i = 5
-        End If
-        Label2.Text = appoggio_second.Substring(0, i)
     End Sub
     Private Sub set_tempo()
         Dim i As Integer
         bpm = Metro.Value
         Label1.Text = bpm
+        ' Assigning the Double to an Integer rounds it to whole milliseconds, so 208 BPM gives
+        ' 60/208*1000 = 288.46, stored as 288. The slider's 40–208 range keeps this between 288
+        ' and 1500.
         milliseconds = 60 / Metro.Value * 1000
         Timer1.Interval = milliseconds
         ' Str puts a leading space before positive numbers, so the five characters include it. At
